@@ -1,0 +1,497 @@
+Imports System.Text.RegularExpressions, System.Text, System.IO
+Public Class Form1
+    Dim SongCount As Integer = 0
+    Dim MissingInfo As String = "==Missing Info=="
+    ''' <summary>
+    ''' This holds the enum name, not a folder path. bgw1_DoWork overwrites it from ToGoAddress.Text
+    ''' before it is used.
+    ''' </summary>
+    Dim ToGo As String = Environment.SpecialFolder.MyMusic.ToString
+    ''' <summary>
+    ''' Row 0 is never used. Songs occupy rows 1 to SongCount, and list index n maps to row n + 1.
+    ''' Columns are 0 full path, 1 file name, 2 title, 3 artist and 4 album.
+    ''' </summary>
+    Dim SongInfo(0, 4) As String
+
+    Private Sub SongList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SongList.SelectedIndexChanged
+        lstAlbum.TopIndex = SongList.TopIndex
+        lstArtist.TopIndex = SongList.TopIndex
+        lstTitle.TopIndex = SongList.TopIndex
+
+        lstAlbum.SelectedIndex = SongList.SelectedIndex
+        lstArtist.SelectedIndex = SongList.SelectedIndex
+        lstTitle.SelectedIndex = SongList.SelectedIndex
+
+        If SongList.SelectedIndex >= 0 Then
+            ' DirList holds the full paths in the same order as SongList.
+            AxWindowsMediaPlayer1.URL = DirList.Items(SongList.SelectedIndex)
+        End If
+    End Sub
+
+    Private Sub addFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addFile.Click
+        OpenFile.ShowDialog()
+
+    End Sub
+    Private Sub OpenFile_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFile.FileOk
+        bgwAddFile.RunWorkerAsync()
+    End Sub
+    Dim Folder As String
+    Private Sub RefreshLists()
+        DirList.Items.Clear()
+        SongList.Items.Clear()
+        lstAlbum.Items.Clear()
+        lstArtist.Items.Clear()
+        lstTitle.Items.Clear()
+        For i = 1 To SongInfo.GetUpperBound(0)
+            DirList.Items.Add(SongInfo(i, 0))
+            SongList.Items.Add(SongInfo(i, 1))
+            ' VB treats "" as equal to Nothing for strings, so empty tags are shown as MissingInfo
+            ' too. The placeholder is stored back and becomes the folder or file name when
+            ' processing.
+            If SongInfo(i, 2) = Nothing Then
+                SongInfo(i, 2) = MissingInfo
+            End If
+            If SongInfo(i, 3) = Nothing Then
+                SongInfo(i, 3) = MissingInfo
+            End If
+            If SongInfo(i, 4) = Nothing Then
+                SongInfo(i, 4) = MissingInfo
+            End If
+            lstTitle.Items.Add(SongInfo(i, 2))
+            lstArtist.Items.Add(SongInfo(i, 3))
+            lstAlbum.Items.Add(SongInfo(i, 4))
+            VScrollBar1.Maximum = SongCount
+        Next
+
+    End Sub
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
+        ReDim SongInfo(0, 4)
+        SongCount = 0
+        DirList.Items.Clear()
+        RefreshLists()
+    End Sub
+    Private Sub addFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addFolder.Click
+        OpenFolder.ShowDialog()
+        Folder = OpenFolder.SelectedPath.ToString
+        ' The worker starts before the MsgBox, so loading proceeds while the message is shown.
+        bgwAddFolder.RunWorkerAsync()
+        MsgBox("Please be patient when adding multiple files, the program has to get information from every song, 'sterilise' it then store it, This can take a while, Please wait...", MsgBoxStyle.Information, "Please wait")
+
+    End Sub
+    Private Sub AddFolders(ByVal folderPath As Object)
+        Dim dir As New DirectoryInfo(folderPath)
+        Dim dra As FileInfo
+        Dim FilesAdded As Integer = 0
+        ' Only the chosen folder itself is searched, not its subfolders.
+        For Each dra In dir.GetFiles("*.mp3")
+            FilesAdded += 1
+            addFolderItems(folderPath, dra)
+        Next
+        ' New log lines go at index 0, so the latest entry is at the top.
+        Log.TopIndex = Log.Items.Count
+        Log.Items.Insert(0, "Added " & FilesAdded & " songs to the list.")
+    End Sub
+    Private Sub addFolderItems(ByVal Folder, ByVal dra)
+        Dim i As Integer
+        ' ReDim Preserve can only resize the last dimension. Rows are therefore grown by copying
+        ' them into Items and back again after the ReDim clears SongInfo.
+        Dim Items(SongCount, 4), Title, Location
+        For i = 1 To SongCount
+            Items(i, 0) = SongInfo(i, 0)
+            Items(i, 1) = SongInfo(i, 1)
+            Items(i, 2) = SongInfo(i, 2)
+            Items(i, 3) = SongInfo(i, 3)
+            Items(i, 4) = SongInfo(i, 4)
+        Next
+        Title = dra.ToString
+        Location = Folder & "\" & dra.ToString
+        SongCount = SongCount + 1
+        ReDim SongInfo(SongCount, 4)
+        For i = 1 To SongCount - 1
+            SongInfo(i, 0) = Items(i, 0)
+            SongInfo(i, 1) = Items(i, 1)
+            SongInfo(i, 2) = Items(i, 2)
+            SongInfo(i, 3) = Items(i, 3)
+            SongInfo(i, 4) = Items(i, 4)
+        Next
+        SongInfo(SongCount, 0) = Location
+        SongInfo(SongCount, 1) = Title
+    End Sub
+
+    ''' <summary>
+    ''' Re-reads the tags for every row, so hand edits made before a later add are replaced by the
+    ''' file's tags.
+    ''' </summary>
+    Private Sub GetOtherInfo()
+        'sets up:
+        '        SongInfo(i, 2)
+        '        SongInfo(i, 3)
+        '        SongInfo(i, 4)
+        Dim D As Integer = 0
+        Dim i As Integer
+        For i = 1 To SongInfo.GetUpperBound(0)
+            ' An upper bound of 30 gives 31 bytes, but only 30 are read. The last byte and any
+            ' unused padding stay zero, decode to NUL characters, and are then dropped by
+            ' PurgeChars.
+            Dim S_title(30) As Byte, S_artist(30) As Byte, S_album(30) As Byte
+            Dim T_title, T_artist, T_album As String
+            GetID3Tags(SongInfo(i, 0), S_title, S_artist, S_album)
+
+            T_title = ""
+            T_artist = ""
+            T_album = ""
+            ' The ASCII decoder turns bytes above 127 into "?", which PurgeChars then removes, so
+            ' accented letters are lost.
+            T_title = Encoding.ASCII.GetString(S_title)
+            T_artist = Encoding.ASCII.GetString(S_artist)
+            T_album = Encoding.ASCII.GetString(S_album)
+
+            PurgeChars(T_title)
+            PurgeChars(T_artist)
+            PurgeChars(T_album)
+            SongInfo(i, 2) = T_title
+            SongInfo(i, 3) = T_artist
+            SongInfo(i, 4) = T_album
+        Next
+    End Sub
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcess.Click
+        Dim T_TimeStamp As String = TimeOfDay.Hour & ":" & TimeOfDay.Minute & ":" & TimeOfDay.Second & "." & TimeOfDay.Millisecond
+        Log.TopIndex = Log.Items.Count
+        Log.Items.Insert(0, "Processing... Started: " & T_TimeStamp)
+
+        Dim PercentDone As Integer = SongCount / 100
+        bgw1.WorkerReportsProgress = True
+        bgw1.ReportProgress(PercentDone)
+        bgw1.RunWorkerAsync()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the ID3v1 block, which is the last 128 bytes of the file. It holds "TAG" followed by
+    ''' 30-byte title, artist and album fields, hence the offsets -125, -95 and -65 from the end.
+    ''' The byte arrays are filled in place because arrays are reference types, even when passed
+    ''' ByVal.
+    ''' </summary>
+    Private Sub GetID3Tags(ByVal FileDir, ByVal Title, ByVal Artist, ByVal Album)
+        Dim fs As New FileStream(FileDir, FileMode.Open)
+
+        fs.Seek(-125, SeekOrigin.End)
+        fs.Read(Title, 0, 30)
+
+        fs.Seek(-95, SeekOrigin.End)
+        fs.Read(Artist, 0, 30)
+
+        fs.Seek(-65, SeekOrigin.End)
+        fs.Read(Album, 0, 30)
+
+        fs.Close()
+    End Sub
+
+
+
+    ''' <summary>
+    ''' Keeps letters, digits, spaces and brackets, turns "-" into a space and drops everything
+    ''' else. No character is added by both the Select and the regex. Example: "AC/DC - Live"
+    ''' becomes "ACDC   Live". Trailing spaces are cut but leading ones are kept, and an empty
+    ''' result is written back as Nothing.
+    ''' </summary>
+    Private Sub PurgeChars(ByRef ToPurge)
+        Dim cSTrs, ch, priv As String
+        cSTrs = ""
+        priv = ""
+        Dim i As Object
+        For i = 1 To ToPurge.Length
+            ch = ToPurge.Chars(i - 1)
+            Select Case ch
+                Case "("
+                    cSTrs = cSTrs & "("
+                Case ")"
+                    cSTrs = cSTrs & ")"
+                Case "-"
+                    cSTrs = cSTrs & " "
+                Case " "
+                    cSTrs = cSTrs & " "
+            End Select
+            If Regex.IsMatch(ch, "^[a-zA-Z0-9]*$") Then
+                cSTrs = cSTrs & ch
+            End If
+            priv = ch
+        Next
+        If cSTrs = "" Then
+            cSTrs = Nothing
+        End If
+        Dim cont As Boolean = False
+        If cSTrs = "" Or cSTrs = Nothing Then
+            cont = True
+        End If
+        If cSTrs = " " Then
+            cSTrs = Nothing
+            cont = True
+        End If
+
+        While Not cont = True
+            If cSTrs.EndsWith(" ") Then
+                cSTrs = cSTrs.Substring(0, cSTrs.Length - 1)
+                If cSTrs.EndsWith(" ") Then
+                    cont = False
+                Else
+                    cont = True
+                End If
+            Else
+                cont = True
+            End If
+        End While
+        If cSTrs = Nothing Or cSTrs = "" Then
+        Else
+            If cSTrs.Contains(vbLf) Then
+                cSTrs = (cSTrs.Replace(vbLf, ""))
+            End If
+        End If
+        ToPurge = cSTrs
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeDir.Click
+        DestinationFolder.ShowDialog()
+        ToGoAddress.Text = DestinationFolder.SelectedPath
+    End Sub
+
+    Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
+        SongList.TopIndex = VScrollBar1.Value
+        lstTitle.TopIndex = VScrollBar1.Value
+        lstArtist.TopIndex = VScrollBar1.Value
+        lstAlbum.TopIndex = VScrollBar1.Value
+    End Sub
+
+    Private Sub bgw1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgw1.DoWork
+        ToGo = ToGoAddress.Text
+        pbProcessed.Maximum = SongCount
+        Dim Conflicts As Integer = 0
+        Dim Title As String
+        Dim Artist As String
+        Dim i As Integer
+        Dim Album As String
+        Dim PerDone As Integer
+        For i = 1 To SongInfo.GetUpperBound(0)
+            Title = SongInfo(i, 2)
+            Artist = SongInfo(i, 3)
+            Album = SongInfo(i, 4)
+            'ToGo = folder this functions saves to.
+            'then goes to artist
+            'then goes to album
+            'Then goes to title + .mp3
+            'Each time, if the final isn't there yet
+            If File.Exists(ToGo & "\" & Artist & "\" & Album & "\" & Title & ".mp3") Then
+                Conflict(Conflicts, Artist, Album, Title, i)
+            Else
+                ' CreateDirectory does nothing when the folder already exists, so these calls can
+                ' be repeated for every song.
+                System.IO.Directory.CreateDirectory(ToGo)
+                System.IO.Directory.CreateDirectory(ToGo & "\" & Artist)
+                System.IO.Directory.CreateDirectory(ToGo & "\" & Artist & "\" & Album)
+
+                If chkCopy.Checked = True Then
+                    File.Copy(SongInfo(i, 0), ToGo & "\" & Artist & "\" & Album & "\" & Title & ".mp3")
+                ElseIf chkMove.Checked = True Then
+                    System.IO.File.Move(SongInfo(i, 0), ToGo & "\" & Artist & "\" & Album & "\" & Title & ".mp3")
+                End If
+
+            End If 'end conflict check
+            ' Example: with 3 songs, i = 2 gives CInt(66.67) = 67.
+            PerDone = CInt(100 / SongCount * i)
+
+            pbProcessed.Value = i
+            Me.Text = PerDone & "% - Gallavex's Music Sorter"
+            cmdProcess.Text = PerDone & "%"
+        Next
+        Log.TopIndex = Log.Items.Count
+        Log.Items.Insert(0, Conflicts & " Files with the same name where found")
+        If chkFinPrompt.CheckState = CheckState.Checked Then
+            MsgBox("Done!" & vbNewLine & SongCount & " Songs Succsessfuly moved.")
+        End If
+
+
+        Dim EndstampString As String = TimeOfDay.Hour & ":" & TimeOfDay.Minute & ":" & TimeOfDay.Second & "." & TimeOfDay.Millisecond
+        Log.TopIndex = Log.Items.Count
+        Log.Items.Insert(0, "Finished at: " & EndstampString)
+    End Sub
+
+    ''' <summary>
+    ''' Picks the first free "Title (K).mp3", starting at K = 2. If "Song.mp3" and "Song (2).mp3"
+    ''' exist, the file goes to "Song (3).mp3". Conflicts is ByRef, so the caller's count rises once
+    ''' per song.
+    ''' </summary>
+    Private Sub Conflict(ByRef Conflicts, ByVal SongArtist, ByVal SongAlbum, ByVal SongTitle, ByVal i)
+        Conflicts += 1
+        Dim K As Integer = 2
+        While File.Exists(ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3")
+            Log.TopIndex = Log.Items.Count
+            Log.Items.Insert(0, ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3 Already Exists, Trying to fix.")
+            K = K + 1
+        End While
+        System.IO.Directory.CreateDirectory(ToGo)
+        System.IO.Directory.CreateDirectory(ToGo & "\" & SongArtist)
+        System.IO.Directory.CreateDirectory(ToGo & "\" & SongArtist & "\" & SongAlbum)
+        If chkCopy.Checked = True Then
+            File.Copy(SongInfo(i, 0), ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3")
+        ElseIf chkMove.Checked = True Then
+            File.Move(SongInfo(i, 0), ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3")
+        End If
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Every DoWork handler here reads and writes controls from the worker thread and relies on
+        ' this setting.
+        CheckForIllegalCrossThreadCalls = False
+    End Sub
+
+    Private Sub Log_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles Log.DrawItem
+        Log.TopIndex = Log.Items.Count
+    End Sub
+
+    Private Sub cmdChangeTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeTitle.Click
+        ' SelectedIndex is 0-based, while SongInfo rows start at 1.
+        Dim a As Integer = lstTitle.SelectedIndex + 1
+        Dim b As String = SongInfo(a, 2)
+
+        Dim c As String = b
+        c = InputBox("Please enter new Title for " & b, "Update Title", b)
+        ' InputBox returns "" on Cancel, so an empty entry leaves the value unchanged.
+        If c = "" Then
+        Else
+            SongInfo(a, 2) = c
+        End If
+        RefreshLists()
+        lstTitle.TopIndex = a
+    End Sub
+
+    Private Sub cmdChangeArtist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeArtist.Click
+        Dim a As Integer = lstArtist.SelectedIndex + 1
+        Dim b As String = SongInfo(a, 3)
+
+        Dim c As String = b
+        c = InputBox("Please enter new Artist for " & b, "Update Artist", b)
+        If c = "" Then
+        Else
+            SongInfo(a, 3) = c
+        End If
+        RefreshLists()
+        lstTitle.TopIndex = a
+    End Sub
+
+    Private Sub cmdChangeAlbum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeAlbum.Click
+        Dim a As Integer = lstAlbum.SelectedIndex + 1
+        Dim b As String = SongInfo(a, 4)
+
+        Dim c As String = b
+        c = InputBox("Please enter new Album for " & b, "Update Album", b)
+        If c = "" Then
+        Else
+            SongInfo(a, 4) = c
+        End If
+        RefreshLists()
+        lstTitle.TopIndex = a
+    End Sub
+
+    Private Sub lstTitle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstTitle.SelectedIndexChanged
+        lstAlbum.TopIndex = lstTitle.TopIndex
+        lstArtist.TopIndex = lstTitle.TopIndex
+        SongList.TopIndex = lstTitle.TopIndex
+
+        lstAlbum.SelectedIndex = lstTitle.SelectedIndex
+        lstArtist.SelectedIndex = lstTitle.SelectedIndex
+        SongList.SelectedIndex = lstTitle.SelectedIndex
+    End Sub
+
+    Private Sub lstArtist_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstArtist.SelectedIndexChanged
+        lstAlbum.TopIndex = lstArtist.TopIndex
+        lstTitle.TopIndex = lstArtist.TopIndex
+        SongList.TopIndex = lstArtist.TopIndex
+
+        lstAlbum.SelectedIndex = lstArtist.SelectedIndex
+        lstTitle.SelectedIndex = lstArtist.SelectedIndex
+        SongList.SelectedIndex = lstArtist.SelectedIndex
+    End Sub
+
+    Private Sub lstAlbum_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstAlbum.SelectedIndexChanged
+        lstArtist.TopIndex = lstAlbum.TopIndex
+        lstTitle.TopIndex = lstAlbum.TopIndex
+        SongList.TopIndex = lstAlbum.TopIndex
+
+        lstArtist.SelectedIndex = lstAlbum.SelectedIndex
+        lstTitle.SelectedIndex = lstAlbum.SelectedIndex
+        SongList.SelectedIndex = lstAlbum.SelectedIndex
+    End Sub
+
+    ''' <summary>
+    ''' With a 1 ms interval this polls the state. The edit, clear and process buttons stay disabled
+    ''' while no songs are loaded, and adding is blocked while bgw1 runs.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If SongCount < 1 Then
+            cmdProcess.Enabled = False
+            cmdChangeAlbum.Enabled = False
+            cmdChangeArtist.Enabled = False
+            cmdChangeTitle.Enabled = False
+            cmdClear.Enabled = False
+        Else
+            cmdProcess.Enabled = True
+            cmdChangeAlbum.Enabled = True
+            cmdChangeArtist.Enabled = True
+            cmdChangeTitle.Enabled = True
+            cmdClear.Enabled = True
+
+        End If
+        If bgw1.IsBusy Then
+            addFolder.Enabled = False
+            addFile.Enabled = False
+            cmdChangeDir.Enabled = False
+        Else
+            addFolder.Enabled = True
+            addFile.Enabled = True
+            cmdChangeDir.Enabled = True
+        End If
+        If SongCount > 0 And bgw1.IsBusy Then
+        Else
+            cmdProcess.Text = "Process"
+            Me.Text = "Gallavex's Music Sorter"
+
+        End If
+    End Sub
+
+    Private Sub bgwAddFolder_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwAddFolder.DoWork
+        AddFolders(Folder)
+        GetOtherInfo()
+        RefreshLists()
+    End Sub
+
+    Private Sub bgwAddFile_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwAddFile.DoWork
+        Dim Items(SongCount, 4)
+        Dim i As Integer = 0
+        For i = 1 To SongCount
+            Items(i, 0) = SongInfo(i, 0)
+            Items(i, 1) = SongInfo(i, 1)
+            Items(i, 2) = SongInfo(i, 2)
+            Items(i, 3) = SongInfo(i, 3)
+            Items(i, 4) = SongInfo(i, 4)
+        Next
+        Dim PreviousLength As Integer = SongCount
+        Dim add1, add2
+
+        add2 = OpenFile.FileName
+        ' FileName is the full path, while SafeFileName is only the name with its extension.
+        add1 = OpenFile.SafeFileName
+        SongCount = SongCount + 1
+        ReDim SongInfo(SongCount, 4)
+        For i = 1 To PreviousLength
+            SongInfo(i, 0) = Items(i, 0)
+            SongInfo(i, 1) = Items(i, 1)
+            SongInfo(i, 2) = Items(i, 2)
+            SongInfo(i, 3) = Items(i, 3)
+            SongInfo(i, 4) = Items(i, 4)
+        Next
+        SongInfo(SongCount, 0) = add2
+        SongInfo(SongCount, 1) = add1
+
+        GetOtherInfo()
+        RefreshLists()
+    End Sub
+End Class
