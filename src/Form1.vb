@@ -103,8 +103,8 @@ Public Class Form1
             Items(i, 3) = SongInfo(i, 3)
             Items(i, 4) = SongInfo(i, 4)
         Next
-        Title = dra.ToString
-        Location = Folder & "\" & dra.ToString
+        Title = dra.Name
+        Location = Folder & "\" & dra.Name
         SongCount = SongCount + 1
         ReDim SongInfo(SongCount, 4)
         For i = 1 To SongCount - 1
