@@ -161,7 +161,6 @@ Public Class Form1
 
         Dim PercentDone As Integer = SongCount / 100
         bgw1.WorkerReportsProgress = True
-        bgw1.ReportProgress(PercentDone)
         bgw1.RunWorkerAsync()
     End Sub
 
