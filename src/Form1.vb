@@ -159,8 +159,6 @@ Public Class Form1
         Log.TopIndex = Log.Items.Count
         Log.Items.Insert(0, "Processing... Started: " & T_TimeStamp)
 
-        Dim PercentDone As Integer = SongCount / 100
-        bgw1.WorkerReportsProgress = True
         bgw1.RunWorkerAsync()
     End Sub
 
