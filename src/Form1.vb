@@ -165,22 +165,27 @@ Public Class Form1
     ''' <summary>
     ''' Reads the ID3v1 block, which is the last 128 bytes of the file. It holds "TAG" followed by
     ''' 30-byte title, artist and album fields, hence the offsets -125, -95 and -65 from the end.
+    ''' A file without "TAG" there has no block, and its fields stay empty.
     ''' The byte arrays are filled in place because arrays are reference types, even when passed
     ''' ByVal.
     ''' </summary>
     Private Sub GetID3Tags(ByVal FileDir, ByVal Title, ByVal Artist, ByVal Album)
-        Dim fs As New FileStream(FileDir, FileMode.Open)
+        Using fs As New FileStream(FileDir, FileMode.Open, FileAccess.Read)
+            Dim Tag(2) As Byte
+            fs.Seek(-128, SeekOrigin.End)
+            fs.Read(Tag, 0, 3)
+            If Encoding.ASCII.GetString(Tag) <> "TAG" Then Exit Sub
 
-        fs.Seek(-125, SeekOrigin.End)
-        fs.Read(Title, 0, 30)
+            fs.Seek(-125, SeekOrigin.End)
+            fs.Read(Title, 0, 30)
 
-        fs.Seek(-95, SeekOrigin.End)
-        fs.Read(Artist, 0, 30)
+            fs.Seek(-95, SeekOrigin.End)
+            fs.Read(Artist, 0, 30)
 
-        fs.Seek(-65, SeekOrigin.End)
-        fs.Read(Album, 0, 30)
+            fs.Seek(-65, SeekOrigin.End)
+            fs.Read(Album, 0, 30)
 
-        fs.Close()
+        End Using
     End Sub
 
 

@@ -90,6 +90,13 @@ Public Class Form1Tests
         Assert.Equal({"The Band"}, Items("lstArtist"))
         Assert.Equal({"Greatest"}, Items("lstAlbum"))
         Assert.Equal({file}, Items("DirList"))
+        ' A file with no tag block, held open by a player, is still added, with no tags.
+        Dim bare = Path.Combine(Dir, "bare.mp3")
+        IO.File.WriteAllText(bare, New String("x"c, 200))
+        Using player As New FileStream(bare, FileMode.Open, FileAccess.Read)
+            AddFile(bare)
+        End Using
+        Assert.Equal({"First Song", "==Missing Info=="}, Items("lstTitle"))
     End Sub
 
     <Fact>
