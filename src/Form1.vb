@@ -71,7 +71,7 @@ Public Class Form1
         RefreshLists()
     End Sub
     Private Sub addFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addFolder.Click
-        OpenFolder.ShowDialog()
+        If OpenFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
         Folder = OpenFolder.SelectedPath.ToString
         ' The worker starts before the MsgBox, so loading proceeds while the message is shown.
         bgwAddFolder.RunWorkerAsync()
@@ -252,7 +252,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeDir.Click
-        DestinationFolder.ShowDialog()
+        If DestinationFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
         ToGoAddress.Text = DestinationFolder.SelectedPath
     End Sub
 

@@ -61,13 +61,17 @@ Public Class Form1Tests
         Return DirectCast(Ctl(list), ListBox).Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
     End Function
 
-    ' Answers the InputBox that the handler opens with the given text.
+    ' Answers the InputBox that the handler opens with the given text; with Nothing, cancels every box it opens.
     Private Sub Answer(ByVal handler As String, ByVal text As String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
                 For Each box As Form In Application.OpenForms
                     If box IsNot Form Then
+                        If text Is Nothing Then
+                            box.DialogResult = DialogResult.Cancel
+                            Return
+                        End If
                         timer.Stop()
                         Dim controls = box.Controls.Cast(Of Control)()
                         controls.OfType(Of TextBox)().Single().Text = text
@@ -105,6 +109,10 @@ Public Class Form1Tests
         Mp3("b.mp3", "B", "X", "?!")
         Mp3("sub\c.mp3", "C", "X", "Y")
         IO.File.WriteAllText(Path.Combine(Dir, "notes.txt"), "not a song")
+        Ctl("OpenFolder").SelectedPath = Dir
+        Answer("addFolder_Click", Nothing)
+        WaitFor("bgwAddFolder")
+        Assert.Empty(Items("SongList"))
         GetType(Form1).GetField("Folder", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Form, Dir)
         Ctl("bgwAddFolder").RunWorkerAsync()
         WaitFor("bgwAddFolder")
@@ -157,6 +165,8 @@ Public Class Form1Tests
     Public Sub ProcessCopiesEachSongToArtistAlbumTitle()
         Dim file = Mp3("one.mp3", "First Song", "The Band", "Greatest")
         AddFile(file)
+        Answer("Button1_Click", Nothing)
+        Assert.Equal(Path.Combine(Dir, "out"), Ctl("ToGoAddress").Text)
         Process()
         Assert.True(IO.File.Exists(Path.Combine(Dir, "out", "The Band", "Greatest", "First Song.mp3")))
         Assert.True(IO.File.Exists(file))
