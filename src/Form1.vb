@@ -425,7 +425,8 @@ Public Class Form1
 
     ''' <summary>
     ''' With a 1 ms interval this polls the state. The edit, clear and process buttons stay disabled
-    ''' while no songs are loaded, and adding is blocked while bgw1 runs.
+    ''' while no songs are loaded. As the workers share SongInfo, adding and processing are blocked
+    ''' while a worker runs.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If SongCount < 1 Then
@@ -435,7 +436,7 @@ Public Class Form1
             cmdChangeTitle.Enabled = False
             cmdClear.Enabled = False
         Else
-            cmdProcess.Enabled = True
+            cmdProcess.Enabled = Not (bgw1.IsBusy Or bgwAddFolder.IsBusy Or bgwAddFile.IsBusy)
             cmdChangeAlbum.Enabled = True
             cmdChangeArtist.Enabled = True
             cmdChangeTitle.Enabled = True
@@ -447,8 +448,8 @@ Public Class Form1
             addFile.Enabled = False
             cmdChangeDir.Enabled = False
         Else
-            addFolder.Enabled = True
-            addFile.Enabled = True
+            addFolder.Enabled = Not (bgwAddFolder.IsBusy Or bgwAddFile.IsBusy)
+            addFile.Enabled = Not (bgwAddFolder.IsBusy Or bgwAddFile.IsBusy)
             cmdChangeDir.Enabled = True
         End If
         If SongCount > 0 And bgw1.IsBusy Then
