@@ -37,6 +37,10 @@ Public Class Form1
     End Sub
     Dim Folder As String
     Private Sub RefreshLists()
+        ' RefreshLists runs on the UI thread; without BeginUpdate each Add lays the whole list out again.
+        For Each List As ListBox In {DirList, SongList, lstTitle, lstArtist, lstAlbum}
+            List.BeginUpdate()
+        Next
         DirList.Items.Clear()
         SongList.Items.Clear()
         lstAlbum.Items.Clear()
@@ -61,6 +65,9 @@ Public Class Form1
             lstArtist.Items.Add(SongInfo(i, 3))
             lstAlbum.Items.Add(SongInfo(i, 4))
             VScrollBar1.Maximum = SongCount
+        Next
+        For Each List As ListBox In {DirList, SongList, lstTitle, lstArtist, lstAlbum}
+            List.EndUpdate()
         Next
 
     End Sub
@@ -88,8 +95,10 @@ Public Class Form1
             addFolderItems(folderPath, dra)
         Next
         ' New log lines go at index 0, so the latest entry is at the top.
-        Log.TopIndex = Log.Items.Count
-        Log.Items.Insert(0, "Added " & FilesAdded & " songs to the list.")
+        Invoke(New MethodInvoker(Sub()
+                                     Log.TopIndex = Log.Items.Count
+                                     Log.Items.Insert(0, "Added " & FilesAdded & " songs to the list.")
+                                 End Sub))
     End Sub
     Private Sub addFolderItems(ByVal Folder, ByVal dra)
         Dim i As Integer
@@ -265,7 +274,7 @@ Public Class Form1
 
     Private Sub bgw1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgw1.DoWork
         ToGo = ToGoAddress.Text
-        pbProcessed.Maximum = SongCount
+        Invoke(New MethodInvoker(Sub() pbProcessed.Maximum = SongCount))
         Dim Conflicts As Integer = 0
         Dim Title As String
         Dim Artist As String
@@ -300,20 +309,26 @@ Public Class Form1
             ' Example: with 3 songs, i = 2 gives CInt(66.67) = 67.
             PerDone = CInt(100 / SongCount * i)
 
-            pbProcessed.Value = i
-            Me.Text = PerDone & "% - Gallavex's Music Sorter"
-            cmdProcess.Text = PerDone & "%"
+            Invoke(New MethodInvoker(Sub()
+                                         pbProcessed.Value = i
+                                         Me.Text = PerDone & "% - Gallavex's Music Sorter"
+                                         cmdProcess.Text = PerDone & "%"
+                                     End Sub))
         Next
-        Log.TopIndex = Log.Items.Count
-        Log.Items.Insert(0, Conflicts & " Files with the same name where found")
+        Invoke(New MethodInvoker(Sub()
+                                     Log.TopIndex = Log.Items.Count
+                                     Log.Items.Insert(0, Conflicts & " Files with the same name where found")
+                                 End Sub))
         If chkFinPrompt.CheckState = CheckState.Checked Then
             MsgBox("Done!" & vbNewLine & SongCount & " Songs Succsessfuly moved.")
         End If
 
 
         Dim EndstampString As String = TimeOfDay.Hour & ":" & TimeOfDay.Minute & ":" & TimeOfDay.Second & "." & TimeOfDay.Millisecond
-        Log.TopIndex = Log.Items.Count
-        Log.Items.Insert(0, "Finished at: " & EndstampString)
+        Invoke(New MethodInvoker(Sub()
+                                     Log.TopIndex = Log.Items.Count
+                                     Log.Items.Insert(0, "Finished at: " & EndstampString)
+                                 End Sub))
     End Sub
 
     ''' <summary>
@@ -325,8 +340,10 @@ Public Class Form1
         Conflicts += 1
         Dim K As Integer = 2
         While File.Exists(ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3")
-            Log.TopIndex = Log.Items.Count
-            Log.Items.Insert(0, ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3 Already Exists, Trying to fix.")
+            Invoke(New MethodInvoker(Sub()
+                                         Log.TopIndex = Log.Items.Count
+                                         Log.Items.Insert(0, ToGo & "\" & SongArtist & "\" & SongAlbum & "\" & SongTitle & " (" & K & ")" & ".mp3 Already Exists, Trying to fix.")
+                                     End Sub))
             K = K + 1
         End While
         System.IO.Directory.CreateDirectory(ToGo)
@@ -340,8 +357,8 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Every DoWork handler here reads and writes controls from the worker thread and relies on
-        ' this setting.
+        ' The DoWork handlers read controls such as ToGoAddress from the worker thread and rely on
+        ' this setting; they change controls only through Invoke.
         CheckForIllegalCrossThreadCalls = False
     End Sub
 
@@ -463,7 +480,7 @@ Public Class Form1
     Private Sub bgwAddFolder_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwAddFolder.DoWork
         AddFolders(Folder)
         GetOtherInfo()
-        RefreshLists()
+        Invoke(New MethodInvoker(AddressOf RefreshLists))
     End Sub
 
     Private Sub bgwAddFile_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwAddFile.DoWork
@@ -495,6 +512,6 @@ Public Class Form1
         SongInfo(SongCount, 1) = add1
 
         GetOtherInfo()
-        RefreshLists()
+        Invoke(New MethodInvoker(AddressOf RefreshLists))
     End Sub
 End Class
