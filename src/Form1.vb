@@ -38,7 +38,8 @@ Public Class Form1
     Dim Folder As String
     Private Sub RefreshLists()
         ' RefreshLists runs on the UI thread; without BeginUpdate each Add lays the whole list out again.
-        For Each List As ListBox In {DirList, SongList, lstTitle, lstArtist, lstAlbum}
+        Dim Lists As ListBox() = {DirList, SongList, lstTitle, lstArtist, lstAlbum}
+        For Each List As ListBox In Lists
             List.BeginUpdate()
         Next
         DirList.Items.Clear()
@@ -66,7 +67,7 @@ Public Class Form1
             lstAlbum.Items.Add(SongInfo(i, 4))
             VScrollBar1.Maximum = SongCount
         Next
-        For Each List As ListBox In {DirList, SongList, lstTitle, lstArtist, lstAlbum}
+        For Each List As ListBox In Lists
             List.EndUpdate()
         Next
 
@@ -446,6 +447,7 @@ Public Class Form1
     ''' while a worker runs.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim Adding As Boolean = bgwAddFolder.IsBusy Or bgwAddFile.IsBusy
         If SongCount < 1 Then
             cmdProcess.Enabled = False
             cmdChangeAlbum.Enabled = False
@@ -453,7 +455,7 @@ Public Class Form1
             cmdChangeTitle.Enabled = False
             cmdClear.Enabled = False
         Else
-            cmdProcess.Enabled = Not (bgw1.IsBusy Or bgwAddFolder.IsBusy Or bgwAddFile.IsBusy)
+            cmdProcess.Enabled = Not (bgw1.IsBusy Or Adding)
             cmdChangeAlbum.Enabled = True
             cmdChangeArtist.Enabled = True
             cmdChangeTitle.Enabled = True
@@ -465,8 +467,8 @@ Public Class Form1
             addFile.Enabled = False
             cmdChangeDir.Enabled = False
         Else
-            addFolder.Enabled = Not (bgwAddFolder.IsBusy Or bgwAddFile.IsBusy)
-            addFile.Enabled = Not (bgwAddFolder.IsBusy Or bgwAddFile.IsBusy)
+            addFolder.Enabled = Not Adding
+            addFile.Enabled = Not Adding
             cmdChangeDir.Enabled = True
         End If
         If SongCount > 0 And bgw1.IsBusy Then
