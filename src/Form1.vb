@@ -164,7 +164,7 @@ Public Class Form1
             SongInfo(i, 4) = T_album
         Next
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcess.Click
+    Private Sub cmdProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcess.Click
         Dim T_TimeStamp As String = TimeOfDay.Hour & ":" & TimeOfDay.Minute & ":" & TimeOfDay.Second & "." & TimeOfDay.Millisecond
         Log.TopIndex = Log.Items.Count
         Log.Items.Insert(0, "Processing... Started: " & T_TimeStamp)
@@ -261,7 +261,7 @@ Public Class Form1
         ToPurge = cSTrs
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeDir.Click
+    Private Sub cmdChangeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeDir.Click
         If DestinationFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
         ToGoAddress.Text = DestinationFolder.SelectedPath
     End Sub

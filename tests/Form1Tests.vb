@@ -53,7 +53,7 @@ Public Class Form1Tests
     End Sub
 
     Private Sub Process()
-        CallPrivate("Button4_Click", Form, EventArgs.Empty)
+        CallPrivate("cmdProcess_Click", Form, EventArgs.Empty)
         WaitFor("bgw1")
     End Sub
 
@@ -167,9 +167,9 @@ Public Class Form1Tests
     Public Sub ProcessCopiesEachSongToArtistAlbumTitle()
         Dim file = Mp3("one.mp3", "First Song", "The Band", "Greatest")
         AddFile(file)
-        Answer("Button1_Click", Nothing)
+        Answer("cmdChangeDir_Click", Nothing)
         Assert.Equal(Path.Combine(Dir, "out"), Ctl("ToGoAddress").Text)
-        CallPrivate("Button4_Click", Form, EventArgs.Empty)
+        CallPrivate("cmdProcess_Click", Form, EventArgs.Empty)
         CallPrivate("Timer1_Tick", Form, EventArgs.Empty)
         Ctl("cmdProcess").PerformClick()
         WaitFor("bgw1")
