@@ -369,46 +369,43 @@ Public Class Form1
 
     Private Sub cmdChangeTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeTitle.Click
         ' SelectedIndex is 0-based, while SongInfo rows start at 1.
-        Dim a As Integer = lstTitle.SelectedIndex + 1
-        Dim b As String = SongInfo(a, 2)
+        Dim Row As Integer = lstTitle.SelectedIndex + 1
+        Dim OldValue As String = SongInfo(Row, 2)
 
-        Dim c As String = b
-        c = InputBox("Please enter new Title for " & b, "Update Title", b)
+        Dim NewValue As String = InputBox("Please enter new Title for " & OldValue, "Update Title", OldValue)
         ' InputBox returns "" on Cancel, so an empty entry leaves the value unchanged.
-        If c = "" Then
+        If NewValue = "" Then
         Else
-            SongInfo(a, 2) = c
+            SongInfo(Row, 2) = NewValue
         End If
         RefreshLists()
-        lstTitle.TopIndex = a
+        lstTitle.TopIndex = Row
     End Sub
 
     Private Sub cmdChangeArtist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeArtist.Click
-        Dim a As Integer = lstArtist.SelectedIndex + 1
-        Dim b As String = SongInfo(a, 3)
+        Dim Row As Integer = lstArtist.SelectedIndex + 1
+        Dim OldValue As String = SongInfo(Row, 3)
 
-        Dim c As String = b
-        c = InputBox("Please enter new Artist for " & b, "Update Artist", b)
-        If c = "" Then
+        Dim NewValue As String = InputBox("Please enter new Artist for " & OldValue, "Update Artist", OldValue)
+        If NewValue = "" Then
         Else
-            SongInfo(a, 3) = c
+            SongInfo(Row, 3) = NewValue
         End If
         RefreshLists()
-        lstTitle.TopIndex = a
+        lstTitle.TopIndex = Row
     End Sub
 
     Private Sub cmdChangeAlbum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeAlbum.Click
-        Dim a As Integer = lstAlbum.SelectedIndex + 1
-        Dim b As String = SongInfo(a, 4)
+        Dim Row As Integer = lstAlbum.SelectedIndex + 1
+        Dim OldValue As String = SongInfo(Row, 4)
 
-        Dim c As String = b
-        c = InputBox("Please enter new Album for " & b, "Update Album", b)
-        If c = "" Then
+        Dim NewValue As String = InputBox("Please enter new Album for " & OldValue, "Update Album", OldValue)
+        If NewValue = "" Then
         Else
-            SongInfo(a, 4) = c
+            SongInfo(Row, 4) = NewValue
         End If
         RefreshLists()
-        lstTitle.TopIndex = a
+        lstTitle.TopIndex = Row
     End Sub
 
     Private Sub lstTitle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstTitle.SelectedIndexChanged
