@@ -137,7 +137,6 @@ Public Class Form1
         '        SongInfo(i, 2)
         '        SongInfo(i, 3)
         '        SongInfo(i, 4)
-        Dim D As Integer = 0
         Dim i As Integer
         For i = 1 To SongInfo.GetUpperBound(0)
             ' An upper bound of 30 gives 31 bytes, but only 30 are read. The last byte and any
@@ -147,9 +146,6 @@ Public Class Form1
             Dim T_title, T_artist, T_album As String
             GetID3Tags(SongInfo(i, 0), S_title, S_artist, S_album)
 
-            T_title = ""
-            T_artist = ""
-            T_album = ""
             ' The ASCII decoder turns bytes above 127 into "?", which PurgeChars then removes, so
             ' accented letters are lost.
             T_title = Encoding.ASCII.GetString(S_title)
