@@ -203,58 +203,56 @@ Public Class Form1
     ''' result is written back as Nothing.
     ''' </summary>
     Private Sub PurgeChars(ByRef ToPurge)
-        Dim cSTrs, ch, priv As String
-        cSTrs = ""
-        priv = ""
-        Dim i As Object
+        Dim Purged, ch As String
+        Purged = ""
+        Dim i As Integer
         For i = 1 To ToPurge.Length
             ch = ToPurge.Chars(i - 1)
             Select Case ch
                 Case "("
-                    cSTrs = cSTrs & "("
+                    Purged = Purged & "("
                 Case ")"
-                    cSTrs = cSTrs & ")"
+                    Purged = Purged & ")"
                 Case "-"
-                    cSTrs = cSTrs & " "
+                    Purged = Purged & " "
                 Case " "
-                    cSTrs = cSTrs & " "
+                    Purged = Purged & " "
             End Select
             If Regex.IsMatch(ch, "^[a-zA-Z0-9]*$") Then
-                cSTrs = cSTrs & ch
+                Purged = Purged & ch
             End If
-            priv = ch
         Next
-        If cSTrs = "" Then
-            cSTrs = Nothing
+        If Purged = "" Then
+            Purged = Nothing
         End If
-        Dim cont As Boolean = False
-        If cSTrs = "" Or cSTrs = Nothing Then
-            cont = True
+        Dim Done As Boolean = False
+        If Purged = "" Or Purged = Nothing Then
+            Done = True
         End If
-        If cSTrs = " " Then
-            cSTrs = Nothing
-            cont = True
+        If Purged = " " Then
+            Purged = Nothing
+            Done = True
         End If
 
-        While Not cont = True
-            If cSTrs.EndsWith(" ") Then
-                cSTrs = cSTrs.Substring(0, cSTrs.Length - 1)
-                If cSTrs.EndsWith(" ") Then
-                    cont = False
+        While Not Done = True
+            If Purged.EndsWith(" ") Then
+                Purged = Purged.Substring(0, Purged.Length - 1)
+                If Purged.EndsWith(" ") Then
+                    Done = False
                 Else
-                    cont = True
+                    Done = True
                 End If
             Else
-                cont = True
+                Done = True
             End If
         End While
-        If cSTrs = Nothing Or cSTrs = "" Then
+        If Purged = Nothing Or Purged = "" Then
         Else
-            If cSTrs.Contains(vbLf) Then
-                cSTrs = (cSTrs.Replace(vbLf, ""))
+            If Purged.Contains(vbLf) Then
+                Purged = Purged.Replace(vbLf, "")
             End If
         End If
-        ToPurge = cSTrs
+        ToPurge = Purged
     End Sub
 
     Private Sub cmdChangeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangeDir.Click
