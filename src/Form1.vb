@@ -88,12 +88,12 @@ Public Class Form1
     End Sub
     Private Sub AddFolders(ByVal folderPath As Object)
         Dim dir As New DirectoryInfo(folderPath)
-        Dim dra As FileInfo
+        Dim SongFile As FileInfo
         Dim FilesAdded As Integer = 0
         ' Only the chosen folder itself is searched, not its subfolders.
-        For Each dra In dir.GetFiles("*.mp3")
+        For Each SongFile In dir.GetFiles("*.mp3")
             FilesAdded += 1
-            addFolderItems(folderPath, dra)
+            addFolderItems(folderPath, SongFile)
         Next
         ' New log lines go at index 0, so the latest entry is at the top.
         Invoke(New MethodInvoker(Sub()
@@ -101,11 +101,11 @@ Public Class Form1
                                      Log.Items.Insert(0, "Added " & FilesAdded & " songs to the list.")
                                  End Sub))
     End Sub
-    Private Sub addFolderItems(ByVal Folder, ByVal dra)
+    Private Sub addFolderItems(ByVal Folder, ByVal SongFile)
         Dim i As Integer
         ' ReDim Preserve can only resize the last dimension. Rows are therefore grown by copying
         ' them into Items and back again after the ReDim clears SongInfo.
-        Dim Items(SongCount, 4), Title, Location
+        Dim Items(SongCount, 4), FileName, Location
         For i = 1 To SongCount
             Items(i, 0) = SongInfo(i, 0)
             Items(i, 1) = SongInfo(i, 1)
@@ -113,8 +113,8 @@ Public Class Form1
             Items(i, 3) = SongInfo(i, 3)
             Items(i, 4) = SongInfo(i, 4)
         Next
-        Title = dra.Name
-        Location = Folder & "\" & dra.Name
+        FileName = SongFile.Name
+        Location = Folder & "\" & SongFile.Name
         SongCount = SongCount + 1
         ReDim SongInfo(SongCount, 4)
         For i = 1 To SongCount - 1
@@ -125,7 +125,7 @@ Public Class Form1
             SongInfo(i, 4) = Items(i, 4)
         Next
         SongInfo(SongCount, 0) = Location
-        SongInfo(SongCount, 1) = Title
+        SongInfo(SongCount, 1) = FileName
     End Sub
 
     ''' <summary>
@@ -487,11 +487,11 @@ Public Class Form1
             Items(i, 4) = SongInfo(i, 4)
         Next
         Dim PreviousLength As Integer = SongCount
-        Dim add1, add2
+        Dim FileName, Location
 
-        add2 = OpenFile.FileName
-        ' FileName is the full path, while SafeFileName is only the name with its extension.
-        add1 = OpenFile.SafeFileName
+        Location = OpenFile.FileName
+        ' OpenFile.FileName is the full path, while SafeFileName is only the name with its extension.
+        FileName = OpenFile.SafeFileName
         SongCount = SongCount + 1
         ReDim SongInfo(SongCount, 4)
         For i = 1 To PreviousLength
@@ -501,8 +501,8 @@ Public Class Form1
             SongInfo(i, 3) = Items(i, 3)
             SongInfo(i, 4) = Items(i, 4)
         Next
-        SongInfo(SongCount, 0) = add2
-        SongInfo(SongCount, 1) = add1
+        SongInfo(SongCount, 0) = Location
+        SongInfo(SongCount, 1) = FileName
 
         GetOtherInfo()
         Invoke(New MethodInvoker(AddressOf RefreshLists))
