@@ -80,7 +80,7 @@ Public Class Form1
     End Sub
     Private Sub addFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addFolder.Click
         If OpenFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Folder = OpenFolder.SelectedPath.ToString
+        Folder = OpenFolder.SelectedPath
         ' The worker starts before the MsgBox, so loading proceeds while the message is shown.
         bgwAddFolder.RunWorkerAsync()
         MsgBox("Please be patient when adding multiple files, the program has to get information from every song, 'sterilise' it then store it, This can take a while, Please wait...", MsgBoxStyle.Information, "Please wait")
